@@ -723,6 +723,54 @@ Module BaseFunc
     End Sub
 
     ''' <summary>
+    ''' Multiplies two multi-element numbers, schoolbook fashion, into a result as long as the
+    ''' longer operand. Each pair of elements gives c·1e10 + d through Multipl_RFSub, c landing in
+    ''' w(i+j) and d in w(i+j+1), so the product starts one element lower and e rises by 10. The
+    ''' element after m(n+3) is rounded into it and the rest are dropped.
+    ''' </summary>
+    Private Function Multipl_RF(ByRef a As XGFloat, ByRef b As XGFloat) As XGFloat
+        '多倍長の乗算
+        Dim kn As Integer = Maxn_RF(a, b)
+        Dim w(kn + 5) As Double, c, d As Double, i, j, ks As Integer
+
+        Multipl_RF = New XGFloat(kn)
+
+        Arrange_RF(a)
+        Arrange_RF(b)
+        If a.s * b.s <> 0 Then
+            For i = 0 To a.n + 3
+                If a.m(i) <> 0 Then
+                    For j = 0 To b.n + 3
+                        ' Elements below w(kn+5) cannot reach the kept ones except by rounding.
+                        If i + j > kn + 4 Then Exit For
+                        Multipl_RFSub(a.m(i), b.m(j), c, d)
+                        w(i + j) = w(i + j) + c
+                        w(i + j + 1) = w(i + j + 1) + d
+                    Next j
+                End If
+            Next i
+            '桁上げ
+            For i = kn + 5 To 1 Step -1
+                c = Int(w(i) / c10e10)
+                w(i) = w(i) - c * c10e10
+                w(i - 1) = w(i - 1) + c
+            Next i
+            ' A product of the leading elements below 1e10 leaves w(0) zero; the result then
+            ' starts at w(1) and e is lowered by 10.
+            ks = IIf(w(0) = 0, 1, 0)
+            For i = 0 To kn + 3
+                Multipl_RF.m(i) = w(i + ks)
+            Next i
+            Multipl_RF.m(kn + 3) = Multipl_RF.m(kn + 3) + Math.Round(w(kn + 4 + ks) / c10e10)
+            Multipl_RF.s = a.s * b.s
+            Multipl_RF.e = a.e + b.e + 10 - 10 * ks
+            Arrange_RF(Multipl_RF)
+        End If
+        ' Summing the x flags carries either operand's error mark into the result, a zero one too.
+        Multipl_RF.x = Multipl_RF.x + a.x + b.x
+    End Function
+
+    ''' <summary>
     ''' Divides by a Double b. a is first left-justified by ArrangeA_RF so that m(0) holds ten
     ''' digits. Its elements are then copied one place down into b1, so the first quotient element
     ''' has a higher element to draw on.
@@ -803,6 +851,75 @@ Module BaseFunc
         DivD_RF.e = d
         Arrange_RF(DivD_RF)
         DivD_RF.x = a0.x
+    End Function
+
+    ''' <summary>
+    ''' Divides two multi-element numbers by long division in base 1e10, to a result as long as the
+    ''' longer operand. Both are left-justified by ArrangeA_RF, so each quotient element is
+    ''' estimated in Double from three remainder elements over three divisor elements. The estimate
+    ''' is lowered by one, so the remainder never goes negative; an element left too small shows
+    ''' up in the next one, which may then pass 1e10 and is carried at the end.
+    ''' </summary>
+    Private Function Div_RF(ByRef a As XGFloat, ByRef b As XGFloat) As XGFloat
+        '多倍長の除算
+        Dim kn As Integer = Maxn_RF(a, b)
+        Dim a0, b0 As XGFloat
+        Dim q(kn + 5) As Double, r(2 * kn + 11) As Double
+        Dim bd, c, d As Double, i, j, k, ks As Integer
+
+        Div_RF = New XGFloat(kn)
+
+        Arrange_RF(a)
+        Arrange_RF(b)
+        If b.s = 0 Then
+            ' A divisor that is already an error value has had its own message.
+            If b.x >= 0 Then MsgBox("多倍長数のゼロでの除算エラー")
+            Div_RF.x = -1
+        ElseIf a.s <> 0 Then
+            a0 = ArrangeA_RF(a)
+            b0 = ArrangeA_RF(b)
+            ' r(k + 2) holds the remainder element of weight 1e10^-k; the two above it take
+            ' what an estimate leaves over.
+            For k = 0 To a.n + 3
+                r(k + 2) = a0.m(k)
+            Next k
+            bd = b0.m(0) + b0.m(1) / c10e10 + b0.m(2) / c10e10 / c10e10
+            For k = 0 To kn + 5
+                q(k) = Fix((r(k) * c10e10 * c10e10 + r(k + 1) * c10e10 + r(k + 2) + r(k + 3) / c10e10) / bd)
+                If q(k) > 0 Then q(k) = q(k) - 1
+                If q(k) <> 0 Then
+                    ' r -= q(k)·b, aligned so that b.m(j) meets r(k + j + 2).
+                    For j = 0 To b.n + 3
+                        Multipl_RFSub(q(k), b0.m(j), c, d)
+                        r(k + j + 1) = r(k + j + 1) - c
+                        r(k + j + 2) = r(k + j + 2) - d
+                    Next j
+                    '繰り下げ
+                    For i = k + b.n + 5 To 1 Step -1
+                        c = Math.Floor(r(i) / c10e10)
+                        r(i) = r(i) - c * c10e10
+                        r(i - 1) = r(i - 1) + c
+                    Next i
+                End If
+            Next k
+            '桁上げ
+            For k = kn + 5 To 1 Step -1
+                c = Int(q(k) / c10e10)
+                q(k) = q(k) - c * c10e10
+                q(k - 1) = q(k - 1) + c
+            Next k
+            ' A quotient below 1 leaves q(0) zero; the result then starts at q(1) and e is
+            ' lowered by 10. The element after m(n+3) is rounded into it.
+            ks = IIf(q(0) = 0, 1, 0)
+            For k = 0 To kn + 3
+                Div_RF.m(k) = q(k + ks)
+            Next k
+            Div_RF.m(kn + 3) = Div_RF.m(kn + 3) + Math.Round(q(kn + 4 + ks) / c10e10)
+            Div_RF.s = a.s * b.s
+            Div_RF.e = a0.e - b0.e - 10 * ks
+            Arrange_RF(Div_RF)
+        End If
+        Div_RF.x = Div_RF.x + a.x + b.x
     End Function
 
     ''' <summary>
@@ -1251,6 +1368,46 @@ a:
         Sin_RF.s = IIf(Sin_RF.e = -2100000000, 0, i1 * xx.s)
 a:
         Return Sin_RF
+    End Function
+
+    ''' <summary>
+    ''' Sine of an argument already folded to about π/4 or less, by x − x³/3! + x⁵/5! − …, each
+    ''' term made from the last by x²/((2k)(2k+1)) with its sign turned. Stops once the term lies
+    ''' more than 10·(n + 1.9) digits below the sum, as Exp_RF does. The callers set the sign.
+    ''' </summary>
+    Private Function Sin_RFSub(ByRef x As XGFloat) As XGFloat
+        Dim x2 As New XGFloat(x.n), xt As New XGFloat(x.n), k As Integer
+
+        Arrange_RF(x)
+        Sin_RFSub = x.Clone
+        If x.s = 0 Then Exit Function
+        x2 = Multipl_RF(x, x)
+        xt = x.Clone
+        For k = 1 To 10000
+            xt = DivD_RF(Multipl_RF(xt, x2), -(2 * k) * (2 * k + 1))
+            Sin_RFSub = Add_RF(Sin_RFSub, xt)
+            If Sin_RFSub.e - xt.e > 10 * (Sin_RFSub.n + 1.9) Then Exit For
+        Next k
+    End Function
+
+    ''' <summary>
+    ''' Cosine of an argument already folded to about π/4 or less, by 1 − x²/2! + x⁴/4! − …, in
+    ''' the same way as Sin_RFSub. Zero gives 1.
+    ''' </summary>
+    Private Function Cos_RFSub(ByRef x As XGFloat) As XGFloat
+        Dim x2 As New XGFloat(x.n), xt As New XGFloat(x.n), k As Integer
+
+        Cos_RFSub = New XGFloat(x.n)
+        Cos_RFSub.ReSet(x.n, 1, 0, 1)
+        Arrange_RF(x)
+        If x.s = 0 Then Exit Function
+        x2 = Multipl_RF(x, x)
+        xt = Cos_RFSub.Clone
+        For k = 1 To 10000
+            xt = DivD_RF(Multipl_RF(xt, x2), -(2 * k - 1) * (2 * k))
+            Cos_RFSub = Add_RF(Cos_RFSub, xt)
+            If Cos_RFSub.e - xt.e > 10 * (Cos_RFSub.n + 1.9) Then Exit For
+        Next k
     End Function
 
     Private Function Tan_RF(ByRef xx As XGFloat) As XGFloat
