@@ -80,6 +80,120 @@ Partial Public Class dBigCalculator
         InitializeComponent()
     End Sub
 
+    ''' <summary>
+    ''' Fills the tables that every button, key and formula reads, then applies the settings code
+    ''' that the exit handler keeps in ReadMe.txt, and starts in the mode it names.
+    ''' </summary>
+    Private Sub dBigCalculator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim i As Short
+
+        ' The designed 100% layout that ChangeBCSize scales from, taken before anything moves.
+        For i = 0 To Me.Controls.Count - 1
+            With Me.Controls.Item(i)
+                ControlsFontSize(i) = .Font.Size
+                ControlsHeght(i) = .Height
+                ControlsWidth(i) = .Width
+                ControlsLeft(i) = .Left
+                ControlsTop(i) = .Top
+                ControlsAnchor(i) = .Anchor
+            End With
+        Next i
+
+        ' A value holds Nsize + 4 elements of 10 digits.
+        Nsize = 2
+        For i = 0 To 4
+            MemoAE(i) = New XGFloat(Nsize)
+        Next i
+        For i = 0 To 200
+            Xn(i) = New XGFloat(Nsize)
+        Next i
+        For i = 0 To 100
+            Zn(i) = New XGFloat(Nsize)
+        Next i
+
+        ' Each function name is a Case label of Functs. FmPickUp classes the names by index.
+        Mj = Split("A B C D E X Pai + - * / Mod ^ ^2 ^3 ! Sin Cos Tan Sin-1 Cos-1 Tan-1 Sinh Cosh Tanh Sinh-1 Cosh-1 Tanh-1 e^ Ln Log Round Fix √ 3√ Abs ( ) =")
+        For i = 0 To 38
+            NMj(i) = Len(Mj(i))
+        Next i
+
+        ' The keypad buttons with the key each sends and the way CmdBtn_Control handles it. Sinh,
+        ' Cosh and Tanh stand three places after Sin, Cos and Tan, where Shift takes their keys.
+        Dim Btns() As Button = {cmbNum0, cmbNum1, cmbNum2, cmbNum3, cmbNum4, cmbNum5, cmbNum6, cmbNum7, cmbNum8, cmbNum9, _
+            cmbPoint, cmbExp, cmbPlus, cmbMinus, cmbMultipl, cmbDiv, cmbMod, cmbxy, cmbEqual, cmbPlusMinus, cmb1ByNum, _
+            cmbx2, cmbx3, cmbFactorial, cmbRoot, cmb3Root, cmbEx, cmbLn, cmbLog, cmbAbs, cmbRound, cmbFix, _
+            cmbSin, cmbCos, cmbTan, cmbSinh, cmbCosh, cmbTanh, cmbPai, cmbLParenthesis, cmbRParenthesis}
+        Dim Chas() As String = Split("0 1 2 3 4 5 6 7 8 9 . e+ + - * / Mod ^ = +/- 1/x ^2 ^3 ! √ 3√ e^ Ln Log Abs Round Fix Sin Cos Tan Sinh Cosh Tanh Pai ( )")
+        Dim Acts() As String = Split("n1 n1 n1 n1 n1 n1 n1 n1 n1 n1 n1 n1 c2a c2a c2b c2b c2b c2c cee nPM n1Byx c1a c1a c1a " _
+            & "c1p c1p c1p c1p c1p c1p c1p c1p c1pa c1pa c1pa c1pa c1pa c1pa nPai cep cea")
+        For i = 0 To 40
+            CBtnCls(i) = New CBtnClass
+            With CBtnCls(i)
+                .Cmd = Btns(i)
+                .Cha = "BS" & Chas(i)
+                .Act = Acts(i)
+            End With
+        Next i
+
+        ' Keys read by their key code in KeyUp. The characters they type have no entry below, so
+        ' each key acts once.
+        Dim KeyCs() As Keys = {Keys.Return, Keys.Q, Keys.U, Keys.W, Keys.Y, Keys.X, Keys.L, Keys.G, Keys.N, Keys.R, Keys.S, Keys.C, Keys.T}
+        Dim KeyBs() As String = Split("= √ 3√ ^2 ^3 e^ Ln Log +/- 1/x Sin Cos Tan")
+        For i = 0 To 12
+            KeyCTOCbtn(1, i) = KeyCs(i)
+            KeyCTOCbtn(0, i) = Array.IndexOf(Chas, KeyBs(i))
+        Next i
+        ' Characters act as the buttons they read, E as the exponent; a few letters reach the
+        ' function buttons.
+        For i = 33 To 96
+            CharCToCBtn(i) = Array.IndexOf(Chas, CStr(ChrW(i)))
+        Next i
+        For Each Ch As String In Split("E:e+ M:Mod P:Pai A:Abs O:Round F:Fix")
+            CharCToCBtn(AscW(Ch)) = Array.IndexOf(Chas, Mid(Ch, 3))
+        Next
+
+        ' The 7 characters after "Consented" on the marker line: type and mode, colour, digits,
+        ' angle and size, as the exit handler writes them.
+        readmePath = Application.StartupPath + "\ReadMe.txt"
+        Try
+            For Each Rbuf As String In IO.File.ReadAllLines(readmePath, System.Text.Encoding.GetEncoding("Shift-JIS"))
+                If InStr(Rbuf, "[dBigCalculator_ControlString]") <> 0 Then
+                    If InStr(Rbuf, "Consented") <> 0 Then BgBgCType = Mid(Rbuf, InStr(Rbuf, "Consented") + 9, 7)
+                    Exit For
+                End If
+            Next
+        Catch ex As IO.IOException
+        End Try
+
+        Scl = 100
+        If BgBgCType = "" Then
+            dBCColor.rbColorW_Click(Nothing, Nothing)
+        Else
+            ' The colour menu lists the colours in the order of their digits.
+            直接色を指定ToolStripMenuItem.DropDownItems(CInt(Val(Mid(BgBgCType, 2, 1)))).PerformClick()
+            Scl = Val(Mid(BgBgCType, 5, 3))
+            lbSize.Text = CStr(Scl) + "%"
+            ChangeBCSize()
+            Select Case Mid(BgBgCType, 3, 1)
+                Case "8" : 有効８桁ToolStripMenuItem_Click(Nothing, Nothing)
+                Case "2" : 有効１２桁ToolStripMenuItem_Click1(Nothing, Nothing)
+                Case Else : 有効１０桁ToolStripMenuItem_Click(Nothing, Nothing)
+            End Select
+            For Each Angle As String In New String() {"Degree", "Radian", "Gradian"}
+                If Strings.Left(Angle, 1) = Mid(BgBgCType, 4, 1) Then lbAngle.Text = Angle
+            Next
+            If Strings.Left(BgBgCType, 1) = "K" Or Strings.Left(BgBgCType, 1) = "J" Then KeyBoardType()
+        End If
+        Ksize1 = Val(lbDigits.Text)
+        Ksize = Ksize1
+
+        If Strings.Left(BgBgCType, 1) = "B" Or Strings.Left(BgBgCType, 1) = "J" Then
+            数式計算セット()
+        Else
+            逐次計算セット()
+        End If
+    End Sub
+
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
