@@ -6,7 +6,9 @@ Imports System.Text
 
 Module CommonRoutine
 
-    Private Declare Auto Function FindWindow Lib "USER32.DLL" (ByVal cnm As String, ByVal cap As String) As Integer
+    ' A Declare passes a String as VBByRefStr, which Mono cannot marshal from Nothing; as LPTStr
+    ' Nothing still arrives as the null class name that FindWindow takes for "any class".
+    Private Declare Auto Function FindWindow Lib "USER32.DLL" (<Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPTStr)> ByVal cnm As String, ByVal cap As String) As Integer
     Private Declare Auto Function ShowWindow Lib "USER32.DLL" (ByVal hWnd As IntPtr, ByVal nCmdShow As Integer) As Integer
 
 
