@@ -896,7 +896,7 @@ Module BaseFunc
                     Next j
                     '繰り下げ
                     For i = k + b.n + 5 To 1 Step -1
-                        c = Math.Floor(r(i) / c10e10)
+                        c = Int(r(i) / c10e10)
                         r(i) = r(i) - c * c10e10
                         r(i - 1) = r(i - 1) + c
                     Next i
