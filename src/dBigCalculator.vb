@@ -162,7 +162,7 @@ Partial Public Class dBigCalculator
                     Exit For
                 End If
             Next
-        Catch ex As IO.IOException
+        Catch ex As Exception
         End Try
 
         Scl = 100
