@@ -165,12 +165,10 @@ Partial Public Class dBigCalculator
         Catch ex As Exception
         End Try
 
+        ' The colour menu lists the colours in the order of their digits; with no code, 0 is white.
+        直接色を指定ToolStripMenuItem.DropDownItems(CInt(Val(Mid(BgBgCType, 2, 1)))).PerformClick()
         Scl = 100
-        If BgBgCType = "" Then
-            dBCColor.rbColorW_Click(Nothing, Nothing)
-        Else
-            ' The colour menu lists the colours in the order of their digits.
-            直接色を指定ToolStripMenuItem.DropDownItems(CInt(Val(Mid(BgBgCType, 2, 1)))).PerformClick()
+        If BgBgCType <> "" Then
             Scl = Val(Mid(BgBgCType, 5, 3))
             lbSize.Text = CStr(Scl) + "%"
             ChangeBCSize()
