@@ -59,8 +59,7 @@ Public Class dBCColor
     End Sub
 
     Private Sub btnReturn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReturn.Click
-        ' Hides instead of closing, so this form instance is kept and shown again later.
-        Me.Hide()
+        Me.Close()
     End Sub
 
 

@@ -83,6 +83,22 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub TheColourDialogColoursTheCalculatorAndReturnsToIt()
+        Dim c = Ui.Calc()
+        Ui.Run(Sub()
+                   Ui.Expect(Sub(f)
+                                 CType(f, dBCColor).rbColorN.PerformClick()
+                                 CType(f, dBCColor).btnReturn.PerformClick()
+                             End Sub)
+                   c.色指定フォームToolStripMenuItem.PerformClick()
+                   Assert.Equal(Drawing.Color.Navy, c.BackColor)
+                   Assert.True(c.Enabled)
+                   Click(c.cmbNum1, c.cmbPlus, c.cmbNum2, c.cmbEqual)
+                   Assert.Equal("3.", Num(c))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheMemoryAddsRecallsAndClears()
         Dim c = Ui.Calc()
         Ui.Run(Sub()
