@@ -51,10 +51,13 @@ Partial Public Class dBigCalculator
 		Else
 			
 			' With Ctrl held, only these shortcuts apply, and the branch always exits, so nothing
-			' below runs for Ctrl keys.
-			If eventArgs.KeyCode = Keys.Delete Then cmbMemoClear_Click(Nothing, Nothing)
-			If eventArgs.KeyCode = Keys.P Then cmbMemoPlus_Click(Nothing, Nothing)
-			If eventArgs.KeyCode = Keys.R Then cmbMemoReCall_Click(Nothing, Nothing)
+			' below runs for Ctrl keys. The memory keys are left to the number box's own handler
+			' when that box has focus.
+			If Not tbNum.Focused Then
+				If eventArgs.KeyCode = Keys.Delete Then cmbMemoClear_Click(Nothing, Nothing)
+				If eventArgs.KeyCode = Keys.P Then cmbMemoPlus_Click(Nothing, Nothing)
+				If eventArgs.KeyCode = Keys.R Then cmbMemoReCall_Click(Nothing, Nothing)
+			End If
 			
 			If eventArgs.KeyCode = Keys.G Then
 				電卓の形と色クリック()

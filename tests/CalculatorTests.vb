@@ -106,6 +106,16 @@ Public Class CalculatorTests
                    Assert.Equal("8.", Num(c))
                    Click(c.cmbMemoClear, c.cmbMemoReCall)
                    Assert.Equal("0.", Num(c))
+                   ' By keys, with the number box, which typing focuses, getting each key after the form.
+                   Ui.Type(c, "5")
+                   Assert.True(c.tbNum.Focused)
+                   Ui.Key(c, Keys.Control Or Keys.P)
+                   Ui.Key(c, Keys.Delete)
+                   Ui.Key(c, Keys.Control Or Keys.R)
+                   Assert.Equal("5.", Num(c))
+                   Ui.Key(c, Keys.Control Or Keys.Delete)
+                   Ui.Key(c, Keys.Control Or Keys.R)
+                   Assert.Equal("0.", Num(c))
                End Sub)
     End Sub
 
@@ -155,7 +165,9 @@ Public Class CalculatorTests
         Ui.Run(Sub()
                    c.数式計算ToolStripMenuItem.PerformClick()
                    Assert.Equal("数式計算", c.lbMode.Text)
-                   Click(c.cmbMemoPlus, c.cmbMultipl)
+                   Ui.Key(c, Keys.Control Or Keys.P)
+                   Assert.Equal(" X00", c.tbFormula.Text)
+                   Click(c.cmbMultipl)
                    Ui.Type(c, "(")
                    Click(c.cmbMemoPlus, c.cmbPlus, c.cmbNum3)
                    Ui.Type(c, ")")
