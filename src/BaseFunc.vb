@@ -1219,7 +1219,7 @@ a:
         'xc = 与えられた角度値のコピー
         'xp = πのコピー
 
-        Dim kret As Double, i2 As Short, i1 As Short, xc As New XGFloat(xx.n), xp As New XGFloat(xx.n)
+        Dim kret As Double, i2 As Double, i1 As Short, xc As New XGFloat(xx.n), xp As New XGFloat(xx.n)
         Dim xa As New XGFloat(xx.n)
 
         Cos_RF = New XGFloat(xx.n)
@@ -1310,7 +1310,7 @@ a:
     ''' </summary>
     Private Function Sin_RF(ByRef xx As XGFloat) As XGFloat
         'サイン
-        Dim i As Double, i1 As Short, i2 As Short, xc As New XGFloat(xx.n)
+        Dim i As Double, i1 As Short, i2 As Double, xc As New XGFloat(xx.n)
         Dim xp As New XGFloat(xx.n), xa As New XGFloat(xx.n)
 
         Sin_RF = New XGFloat(xx.n)
@@ -1441,9 +1441,10 @@ a:
             Arrange_RF(xc)
         End If
         ' After reduction into [0, π) sin is non-negative, so √(1 − cos²)/cos takes its sign from
-        ' cos.
+        ' cos. tan is odd, so the input's sign is applied last.
         z = Cos_RF(xc)
         z = Tan_RFSub(z)
+        z.s = z.s * xx.s
 a:
         Return z
     End Function
@@ -2061,6 +2062,7 @@ a:
             If a.s < 0 Then
                 MsgBox("負の値の累乗計算は整数値のべき数のみを取り扱います。", 0)
                 z.x = -1
+                GoTo a
             End If
             d1 = (b.m(0) + b.m(1) / c10e10) * (10 ^ b.e)
             e1 = d1 * (Math.Log10(a.m(0)) + a.e)

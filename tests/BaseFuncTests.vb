@@ -75,6 +75,7 @@ Public Class BaseFuncTests
                    Assert.Equal(0S, Value("/", "0", "7").s)
                    Assert.Equal("-0.8414709848", Shown("Sin", "-1"))
                    Assert.Equal("0.5403023059", Shown("Cos", "-1"))
+                   Assert.Equal("-1.557407725", Shown("Tan", "-1"))
                End Sub)
     End Sub
 
@@ -93,9 +94,22 @@ Public Class BaseFuncTests
     End Sub
 
     <Fact>
-    Public Sub DivisionByZeroIsAnErrorWithItsMessage()
+    Public Sub SinesAndCosinesOfAnglesPastAHundredThousand()
         Ui.Calc()
-        Ui.Run(Sub() Assert.Equal("-1 多倍長数のゼロでの除算エラー", Failing("/", "10", "0")))
+        Ui.Run(Sub()
+                   ' 200000 is 63661 multiples of π, more than a Short holds.
+                   Assert.Equal("0.9974440469", Shown("Cos", "200000"))
+                   Assert.Equal("-7.145189521E-02", Shown("Sin", "200000"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RefusedOperandsAreErrorsWithTheirMessages()
+        Ui.Calc()
+        Ui.Run(Sub()
+                   Assert.Equal("-1 多倍長数のゼロでの除算エラー", Failing("/", "10", "0"))
+                   Assert.Equal("-1 負の値の累乗計算は整数値のべき数のみを取り扱います。", Failing("^", "-2", "2.5"))
+               End Sub)
     End Sub
 
     <Fact>
