@@ -82,7 +82,7 @@ Module FormulaExe
                         If Ya = "" Then
                             MsgBox("変数Xnnの添字数が付いていません。X00とします。", , "数式チェック")
                         ElseIf Ya <> "0" And Ya <> "00" Then
-                            MsgBox("変数Xの添字に数字以外(" & k & ")が指定されています。" & vbCr _
+                            MsgBox("変数Xの添字に数字以外(" & Ya & ")が指定されています。" & vbCr _
                                    & "X99としますので、数式を確認して下さい。", , "数式チェック")
                             k = 99
                         End If
@@ -128,7 +128,7 @@ Module FormulaExe
                             Tmp = Mid$(FmArrange, j - 3, 3)
                             If Tmp = "Z07" Then
                                 j = j - 3
-                                FmArrange = Replace(FmArrange, Tmp, "", j, 1)
+                                FmArrange = Mid$(FmArrange, 1, j - 1) & Replace(FmArrange, Tmp, "", j, 1)
 
                             ElseIf Tmp = "Z08" Then
                                 j = j - 3
@@ -145,8 +145,8 @@ Module FormulaExe
                         End If
                         Tmp = "Y" & Right$("0" & CStr(L1), 2)
                         ' When given a start argument, Replace returns only the text from that
-                        ' start onward, so the part before j is put back in front. The evaluation
-                        ' functions below use the same pattern.
+                        ' start onward, so the part before j is put back in front, as for Z07
+                        ' above. The evaluation functions below use the same pattern.
                         FmArrange = Mid$(FmArrange, 1, j - 1) _
                                     & Replace(FmArrange, Ya, Tmp, j, 1)
                         If Left$(Ya, 3) = "Z08" Then Ya = "-" & Mid$(Ya, 4)
@@ -749,8 +749,8 @@ FindYes:
             ' ２つの値のある関数の計算
             ' Format: = {値}関数名{値}
             If L(i) = 5 Then
-                If L(i - 1) <> 1 And L(i - 1) <> 2 _
-               And L(i + 1) <> 1 And L(i + 1) <> 2 Then
+                If (L(i - 1) <> 1 And L(i - 1) <> 2) _
+               Or (L(i + 1) <> 1 And L(i + 1) <> 2) Then
                     MsgBox("累乗計算の底又は指数が数値ではありません。", , "関数の計算")
                     FmDFunc = -1
                     Exit Function
@@ -824,8 +824,8 @@ FindYes:
                     ' Exit Do leaves nothing else to run, so -1 is returned.
                     Exit Do
                 End If
-                If L(i - 1) <> 1 And L(i - 1) <> 2 _
-               And L(i + 1) <> 1 And L(i + 1) <> 2 Then
+                If (L(i - 1) <> 1 And L(i - 1) <> 2) _
+               Or (L(i + 1) <> 1 And L(i + 1) <> 2) Then
                     MsgBox("( " & Ln(i) & " )計算のための２つの数値がありません。", , "*,/,Mod の計算")
                     FmDmdm = -1
                     Exit Do
@@ -895,8 +895,8 @@ FindYes:
                     FmDas = -1
                     Exit Function
                 End If
-                If L(i - 1) <> 1 And L(i - 1) <> 2 _
-               And L(i + 1) <> 1 And L(i + 1) <> 2 Then
+                If (L(i - 1) <> 1 And L(i - 1) <> 2) _
+               Or (L(i + 1) <> 1 And L(i + 1) <> 2) Then
                     MsgBox("( " & Ln(i) & " )計算のための２つのが数値がありません。", , "+,- の計算")
                     FmDas = -1
                     Exit Function

@@ -22,6 +22,8 @@ Public Class FormulaExeTests
                    Assert.Equal(" X01 * ( Sin Y01 + Y02 ) - 3√ X07 ! Mod B", c.tbFormulaTag)
                    Assert.Equal("30.00000000", SjToMj_X2C(c.Xn(101)))
                    Assert.Equal("0.2500000000", SjToMj_X2C(c.Xn(102)))
+                   ' A plus sign just inside a bracket is dropped, and the text before it stays.
+                   Assert.Equal(" 1 + ( 5 )", FmArrange("1+(+5)", c.Xn))
                End Sub)
     End Sub
 
