@@ -80,14 +80,15 @@ Partial Public Class dBigCalculator
 		' j + nSS is the number of integer digits after expansion and k - j - nSS the number of
 		' fraction digits. If either exceeds Ksize1 + 1, the text stays in exponent form.
 		If j + nSS > Ksize1 + 1 Or k - j - nSS > Ksize1 + 1 Then Exit Sub
-		' Example: "1.2e-3" has j = 1, k = 2, so two zeros are inserted to give "0.0012".
+		' Example: "1.2e-3" has j = 1, k = 2, so two zeros are inserted to give "0.0012". j counts
+		' the sign too, so m - 1 takes it off: "-1.2e-3" has j = 2 and gives "-0.0012".
 		If nSS <= 0 Then
-			k = -nSS - j
+			k = -nSS - j + m - 1
 			If k >= 0 Then
 				s3 = StrDup(k, "0")
 				s1 = Strings.Left(s1, m - 1) & "0." & s3 & Mid(s1, m)
 			Else
-				s1 = Strings.Left(s1, -k) & "." & Mid(s1, -k + 1)
+				s1 = Strings.Left(s1, m - 1 - k) & "." & Mid(s1, m - k)
 			End If
 		Else
 			' Example: "1.2e3" gives k = 3 - 2 + 1 = 2 trailing zeros, so "1200.". "1.2345e2"

@@ -64,7 +64,8 @@ Partial Public Class dBigCalculator
         If kP = 1 Then
             St1 = "0" + St1 : j = j + 1
         ElseIf kP = 2 Then
-            If Strings.Left(St1, 1) = "-" Then St1 = "-0."
+            ' A lone minus becomes "-0."; before a fraction, which keeps its own point, "-0".
+            If Strings.Left(St1, 1) = "-" Then St1 = IIf(St2 = "", "-0.", "-0")
         ElseIf kP > 3 Then
             ' A space goes before every third character counted from the right, so "1234567"
             ' becomes "1 234 567". When the length is a multiple of three, the last pass adds a
