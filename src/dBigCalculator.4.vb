@@ -254,7 +254,7 @@ Partial Public Class dBigCalculator
 			' When the last token of the formula counts as a variable (FmPickUp returns 2), it is
 			' replaced by the new label; otherwise the label is appended.
 			If FmPickUp(PaiL) = 2 Then
-				tbFormula.Text = Replace(tbFormula.Text, PaiL, lbX.Text)
+				tbFormula.Text = VB.Left(tbFormula.Text, InStrRev(tbFormula.Text, PaiL) - 1) & lbX.Text
 			Else
 				tbFormula.Text = tbFormula.Text & " " & lbX.Text
 			End If
@@ -308,7 +308,7 @@ Partial Public Class dBigCalculator
                     hsgn = UBound(Split(tbFormula.Text, " "))
                     PMdmy = Split(tbFormula.Text, " ")(hsgn)
                     If FmPickUp(PMdmy) = 2 Then
-                        tbFormula.Text = Replace(tbFormula.Text, PMdmy, lbX.Text)
+                        tbFormula.Text = VB.Left(tbFormula.Text, InStrRev(tbFormula.Text, PMdmy) - 1) & lbX.Text
                     Else
                         tbFormula.Text = tbFormula.Text & " " & lbX.Text
                     End If
