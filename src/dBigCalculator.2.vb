@@ -126,8 +126,10 @@ ENDRTN:
 
     Private Sub 普通の電卓ToolStripMenuItem_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 普通の電卓ToolStripMenuItem.Click
         Dim sOldHeight As Short
-        ' Keeps the rest of the form the same size. The form changes height by as much as the
-        ' formula box does, e.g. a box going from 40 to 0 makes the form 40 shorter.
+        ' ChangeBCSize gives the formula box its designed height again. The box is anchored to the
+        ' bottom, so changing the form by the old height less the new one gives the box its old
+        ' height back and keeps the rest of the form the same: at 100% a box shrunk to 0 makes the
+        ' form 55 shorter.
         sOldHeight = CShort(Me.tbFormula.Height)
         GeneralType()
 
