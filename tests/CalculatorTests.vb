@@ -213,7 +213,7 @@ Public Class CalculatorTests
                    ' A number typed into the box after a right click, with no integer digit.
                    Ui.Key(c, Keys.Escape)
                    Ui.Type(c, "1")
-                   GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.tbNum, New Object() {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+                   Ui.Raise(c.tbNum, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
                    Assert.False(c.tbNum.ReadOnly)
                    c.tbNum.Text = "-.5"
                    Assert.Equal("-0.5", Num(c))

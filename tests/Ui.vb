@@ -126,7 +126,7 @@ Friend Module Ui
         Next
     End Sub
 
-    Private Sub Raise(target As Control, name As String, args As EventArgs)
+    Friend Sub Raise(target As Control, name As String, args As EventArgs)
         GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {args})
     End Sub
 End Module
