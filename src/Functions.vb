@@ -95,27 +95,26 @@ Public Class Functions
     End Sub
 
     Private Sub cmbCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCancel.Click
-        boCancel = False
+        boWriteBack = False
         Close()
     End Sub
 
     ''' <summary>
-    ''' boCancel True means the settings are written back on close. Activated sets it each time and
-    ''' the Cancel button clears it, so closing by Cancel leaves the main calculator's angle unit
-    ''' and inverse choice unchanged.
+    ''' Activated sets it each time and the Cancel button clears it, so closing by Cancel leaves
+    ''' the main calculator's angle unit and inverse choice unchanged.
     ''' </summary>
-    Dim boCancel As Boolean
+    Dim boWriteBack As Boolean
     Private Sub Functions_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
 
         cmbRDG.Text = My.Forms.dBigCalculator.lbAngle.Text
         cbInverse.Checked = My.Forms.dBigCalculator.cbInverse.Checked
 
         Functions_Color()
-        boCancel = True
+        boWriteBack = True
     End Sub
 
     Private Sub Functions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If boCancel = True Then
+        If boWriteBack = True Then
             My.Forms.dBigCalculator.lbAngle.Text = cmbRDG.Text
             My.Forms.dBigCalculator.cbInverse.Checked = cbInverse.Checked
         End If
