@@ -36,11 +36,11 @@ Public Class CBtnClass
     ''' "BF" also closes FuncF first.
     ''' </summary>
     Public Sub m_CmdBtn_Click(sender As Object, e As EventArgs) Handles m_CmdBtn.Click
-        If Microsoft.VisualBasic.Left(m_strChar, 2) = "BS" Then
-            dBigCalculator.CmdBtn_Control(Microsoft.VisualBasic.Mid(m_strChar, 3), m_strAct)
-        ElseIf Microsoft.VisualBasic.Left(m_strChar, 2) = "BF" Then
+        If Left(m_strChar, 2) = "BS" Then
+            dBigCalculator.CmdBtn_Control(Mid(m_strChar, 3), m_strAct)
+        ElseIf Left(m_strChar, 2) = "BF" Then
             dBigCalculator.FuncF.Close()
-            dBigCalculator.CmdBtn_Control(Microsoft.VisualBasic.Mid(m_strChar, 3), m_strAct)
+            dBigCalculator.CmdBtn_Control(Mid(m_strChar, 3), m_strAct)
 
         End If
     End Sub

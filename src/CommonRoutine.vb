@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Imports System.IO
-Imports System.Text
 
 Module CommonRoutine
 
@@ -13,7 +12,7 @@ Module CommonRoutine
 
 
     Sub HelpOpen()
-        Dim Flame, fileName As String
+        Dim fileName As String
         Dim wnd As IntPtr
         fileName = "dBigCalculatorHelp_VBNET"
 
@@ -67,7 +66,7 @@ Module CommonRoutine
     End Function
     Function MemoFloat(ByRef MemoN As XGFloat) As String
         'Memo表示用のXGFloat変換
-        Dim X, e As Long
+        Dim e As Long
         Dim Rbuf, temp As String
         If MemoN.m(0) + MemoN.m(1) = 0 Then
             Rbuf = "0.0"

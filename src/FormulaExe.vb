@@ -563,7 +563,7 @@ FindYes:
             nz = nz + 1
         Loop
         ' Ln(0) is the empty piece, of class 10, so it never counts as a value.
-        Nmax = UBound(Split(FormulaD)) '= Params.length - 1
+        Nmax = UBound(Split(FormulaD))
         For i = 0 To Nmax
             Ln(i) = Split(FormulaD)(i)
             L(i) = FmPickUp(Ln(i))
