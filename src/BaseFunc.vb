@@ -88,7 +88,7 @@ Module BaseFunc
                     ' 10^dr finite; any e of 10 or more still yields at least 1e10, which
                     ' Factorial_RF rejects.
                     dr = tt0.e
-                    If System.Math.Abs(dr) > 10 Then _
+                    If Math.Abs(dr) > 10 Then _
                             dr = Math.Sign(dr) * 10
                     dr = tt0.m(0) * (10.0# ^ dr) * tt0.s
                     zz = Factorial_RF(dr, tt0.n)
@@ -405,7 +405,7 @@ Module BaseFunc
         '与えられた多倍長数を，最高桁a.m(0)が 0.1≦a.m(0)<1 となり，
         'a.n+3番目が整数となるように調整する
         '指数部は常に10の倍数
-        Dim me1, me2, me3, me4 As Double, k, kc1, kc4 As Short, kc2, kc3 As Integer
+        Dim me1, me2, me3, me4 As Double, k, kc1 As Short, kc2 As Integer
 
         ' Fast path: when e is already a multiple of 10 and m(0) is positive, only carries need
         ' settling. If m(0) then stays below 1e10, nothing else changes.
@@ -856,7 +856,7 @@ Module BaseFunc
     ''' <summary>
     ''' Divides two multi-element numbers by long division in base 1e10, to a result as long as the
     ''' longer operand. Both are left-justified by ArrangeA_RF, so each quotient element is
-    ''' estimated in Double from three remainder elements over three divisor elements. The estimate
+    ''' estimated in Double from four remainder elements over three divisor elements. The estimate
     ''' is lowered by one, so the remainder never goes negative; an element left too small shows
     ''' up in the next one, which may then pass 1e10 and is carried at the end.
     ''' </summary>
@@ -1096,7 +1096,7 @@ a:
             '一般計算
             Arrange_RF(x)
             '倍精度による近似値計算
-            x0 = Int(x.e / nr) : z.m(1) = (x.m(0) + x.m(1) / c10e10) ^ (1 / nr) * (10 ^ (CDbl(x.e) / nr - x0))
+            x0 = Int(x.e / nr) : z.m(1) = (x.m(0) + x.m(1) / c10e10) ^ (1 / nr) * (10 ^ (x.e / nr - x0))
             z.m(0) = Fix(z.m(1))
             z.m(1) = Fix((z.m(1) - z.m(0)) * c10e10)
             If z.m(0) = 0 Then z.m(0) = z.m(1) : z.m(1) = 0 : x0 = x0 - 10
@@ -1263,8 +1263,8 @@ a:
             kret = (xc.m(0) + xc.m(1) / c10e10) * 10 ^ xc.e
         End If
 
-        ' Between 1.5707 and 1.5708 the Double cannot tell which side of π/2 xc lies on, so the
-        ' sign is taken from xc − π/2 instead.
+        ' Between the bounds 1.5707 and 1.5708 the side of π/2 is not settled, so the sign is
+        ' taken from xc − π/2 instead.
         If kret >= 1.5707 Then
             ' xp.s = 0 is read as π not yet computed in this call.
             If xp.s = 0 Then xp = Pai_RF(xc.n)
@@ -1716,7 +1716,7 @@ a:
             zn.x = -1
             GoTo a
         Else
-            ' x >= 0 の場合
+            ' x > 0 の場合
             sig = 1
             yy = x.Clone
             zz = Subtract_RF(yy, a10)
@@ -1757,7 +1757,7 @@ a:
             k0 = 1
             Do
                 k0 = k0 + 1
-                a10.ReSet(x.n, CShort((-1) ^ (k0 - 1)), 0, k0)
+                a10.ReSet(x.n, (-1) ^ (k0 - 1), 0, k0)
                 yy = Multipl_RF(yy, zz)
                 xx = DivD_RF(yy, k0)
                 ' Flipping the sign for even k makes the subtraction add t^k/k for even k and
@@ -1955,7 +1955,7 @@ a:
         'まず，アライン
         Arrange_RF(a) : Round_RF = a.Clone : ie = Int((Round_RF.e + 0.1) / 10)
         If ie < Round_RF.n + 3 Then
-            If ie >= 0 - 1 Then
+            If ie >= -1 Then
                 ' Adds 0.5 to the magnitude at the first fractional element, so halves round away
                 ' from zero. The Arrange_RF inside Fix_RF settles an element that reaches 1e10.
                 ' Example: 0.7 is m(0) = 7e9, e = −10, ie = −1; this gives 1.2e10, normalized to
@@ -2116,7 +2116,7 @@ a:
     ''' Takes the 10^10-th root by Newton's method with N = 10^10: z ← z + (x − z^N)/(N·z^(N−1)).
     ''' </summary>
     Private Function Root1E10_RF(ByRef x As XGFloat) As XGFloat
-        Dim ex1 As New XGFloat(x.n), ex0 As New XGFloat(x.n), ex2 As New XGFloat(x.n)
+        Dim ex1 As New XGFloat(x.n), ex0 As New XGFloat(x.n)
         Dim k1 As Short, e As Integer
         Dim z As New XGFloat(x.n)
         z.ReSet(x.n, 1, 0, 1.0#)
@@ -2132,9 +2132,9 @@ a:
             Next
         Else
             'べき乗根をとる
-            e = Fix(x.e / 10000000000.0#)
+            e = Fix(x.e / c10e10)
             z.m(1) = (x.m(0) + x.m(1) / c10e10) ^ (0.0000000001)
-            z.m(1) = z.m(1) * (10 ^ (x.e / 10000000000.0# - e))
+            z.m(1) = z.m(1) * (10 ^ (x.e / c10e10 - e))
             z.m(0) = Fix(z.m(1))
             z.m(1) = Fix((z.m(1) - z.m(0)) * c10e10)
             z.e = e
