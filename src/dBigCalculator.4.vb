@@ -214,7 +214,7 @@ Partial Public Class dBigCalculator
                     hs = MsgBoxBC("数式欄のエディトモードへ移行します。" & vbLf & "キー入力のみ有効です。" & vbLf & "また、電卓ボタンショートカット機能は利用できません。" & vbLf & "このモードから抜け出るには、再度Shift+Ctrl+Enterキーを押します。", 4, "数式欄エディトモード")
                     If hs = MsgBoxResult.Yes Then
                         cmbBack.Tag = "fEdit"
-                        tbFormula.BackColor = System.Drawing.Color.FromArgb(CType(176, Byte), CType(248, Byte), CType(248, Byte))
+                        tbFormula.BackColor = System.Drawing.Color.FromArgb(176, 248, 248)
                         tbNum.Focus()
                         tbFormula.Focus()
                     End If
@@ -359,9 +359,9 @@ Partial Public Class dBigCalculator
 			' "2.5e+" becomes "2.5e-"; other text is left as it is.
 			hsgn = Len(tbFormula.Text) - 1
 			If VB.Right(tbFormula.Text, 2) = "e+" Then
-				tbFormula.Text = Mid(tbFormula.Text, CShort(1), hsgn) & "-"
+				tbFormula.Text = Mid(tbFormula.Text, 1, hsgn) & "-"
 			ElseIf VB.Right(tbFormula.Text, 2) = "e-" Then 
-				tbFormula.Text = Mid(tbFormula.Text, CShort(1), hsgn) & "+"
+				tbFormula.Text = Mid(tbFormula.Text, 1, hsgn) & "+"
 			End If
 		End If
 	End Sub

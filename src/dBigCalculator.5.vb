@@ -416,7 +416,7 @@ ErrCalc:
             ' formula are taken back. Xn must therefore have at least 101 elements.
             If nx = c1 Then  'c1に到達した時nxを0にしてx0~c1の全てを有効化
                 For i = 0 To c1
-                    Xn(i).x = CShort(1)
+                    Xn(i).x = 1
                 Next 
                 j = 1
                 s1 = tbFormula.Text
@@ -425,12 +425,12 @@ ErrCalc:
                     If j = 0 Then Exit Do
                     ' Reads the two characters after each "X" as a slot number, e.g. "X07" marks
                     ' Xn(7) as taken. Here x = 1 means free and x = 0 means taken.
-                    Xn(CInt(Val(Mid(s1, j + 1, 2)))).x = CShort(0)  '±数式内にあるXｎを無効化
+                    Xn(CInt(Val(Mid(s1, j + 1, 2)))).x = 0  '±数式内にあるXｎを無効化
                     j = j + 3
                 Loop While j > 3
                 nx = 0
             End If
-        Loop While Xn(nx).x <> CShort(1)  'xnは開いている（ｘn=0)ところに行く
+        Loop While Xn(nx).x <> 1  'xnは開いている（x=1の）ところに行く
     End Sub
 
     Private Sub ExecFormula(ByVal Formla As String)
@@ -546,9 +546,7 @@ Next_k: '
     End Sub
 
     Public Function NumBox() As XGFloat
-        Dim xNum As New XGFloat(Nsize)
-
-        xNum = BaseFunc.MjToSj_C2X(tbNum.Text)
+        Dim xNum As XGFloat = BaseFunc.MjToSj_C2X(tbNum.Text)
         ' Besides parsing tbNum, this rewrites XnSt(nx) from lbIR, so every caller also changes
         ' the current slot's text.
         XnSt(nx) = CommonRoutine.XnStSet(lbIR.Text)

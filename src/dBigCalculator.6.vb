@@ -82,7 +82,7 @@ Partial Public Class dBigCalculator
         j = Len(St2) : S = Strings.Left(St2, 4)
         If j > 3 Then
             For Li = 4 To j - 1 Step 3
-                S = S + "" + Mid(St2, Li + 1, 3)
+                S = S + Mid(St2, Li + 1, 3)
             Next Li
         End If
         ' Outside Input mode, trailing zeros are trimmed, so ".500" becomes ".5"; ".000" keeps the
@@ -169,8 +169,8 @@ Partial Public Class dBigCalculator
 
     Private Sub KeyBoardType()
         Dim K As Single = Scl / 100
-        ' The title is cut to 15 characters before the suffix is added. The suffix is also 15
-        ' characters long, which is what Right(Me.Text, 15) checks elsewhere.
+        ' The title is cut to 15 characters before the suffix is added. Without its leading space
+        ' the suffix is 15 characters long, which is what Right(Me.Text, 15) checks elsewhere.
         Me.Text = Strings.Left(Me.Text, 15) + " (Keyboard Type)"
         cmbClear.Visible = 0 : cmbClearEntry.Visible = 0 : cmbBack.Visible = 0
         cmbNum0.Visible = 0 : cmbNum1.Visible = 0 : cmbNum2.Visible = 0
@@ -224,9 +224,9 @@ Partial Public Class dBigCalculator
     End Sub
 
     Private Function MsgBoxBC(ByVal MsgSt As String, _
-     Optional ByVal Response As Integer = 0, _
+     Optional ByVal Buttons As Integer = 0, _
      Optional ByVal Title As String = vbNullString) As Integer
-        MsgBoxBC = MsgBox(MsgSt, Response, Title)
+        MsgBoxBC = MsgBox(MsgSt, Buttons, Title)
         ' Every message sets lbX.Tag to "Err.", so showing any message marks an error.
         lbX.Tag = "Err."
     End Function

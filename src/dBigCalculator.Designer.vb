@@ -1055,21 +1055,21 @@ Partial Class dBigCalculator
         '有効８桁ToolStripMenuItem
         '
         Me.有効８桁ToolStripMenuItem.Name = "有効８桁ToolStripMenuItem"
-        Me.有効８桁ToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Space Or System.Windows.Forms.Keys.Back Or System.Windows.Forms.Keys.ShiftKey), System.Windows.Forms.Keys)
+        Me.有効８桁ToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D8), System.Windows.Forms.Keys)
         Me.有効８桁ToolStripMenuItem.Size = New System.Drawing.Size(194, 22)
         Me.有効８桁ToolStripMenuItem.Text = "    ８桁表示"
         '
         '有効１０桁ToolStripMenuItem
         '
         Me.有効１０桁ToolStripMenuItem.Name = "有効１０桁ToolStripMenuItem"
-        Me.有効１０桁ToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Space Or System.Windows.Forms.Keys.ShiftKey), System.Windows.Forms.Keys)
+        Me.有効１０桁ToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D0), System.Windows.Forms.Keys)
         Me.有効１０桁ToolStripMenuItem.Size = New System.Drawing.Size(194, 22)
         Me.有効１０桁ToolStripMenuItem.Text = "   １０桁表示"
         '
         '有効１２桁ToolStripMenuItem
         '
         Me.有効１２桁ToolStripMenuItem.Name = "有効１２桁ToolStripMenuItem"
-        Me.有効１２桁ToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Space Or System.Windows.Forms.Keys.RButton Or System.Windows.Forms.Keys.ShiftKey), System.Windows.Forms.Keys)
+        Me.有効１２桁ToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D2), System.Windows.Forms.Keys)
         Me.有効１２桁ToolStripMenuItem.Size = New System.Drawing.Size(194, 22)
         Me.有効１２桁ToolStripMenuItem.Text = "   １２桁表示"
         '
