@@ -148,7 +148,7 @@ Module BaseFunc
         If i <> 0 Then
             rr = Val(Mid(xx, i + 1))
             If Math.Abs(rr) > 2000000000.0# Then
-                MsgBox("与えられた数字は桁の位が大きすぎて取り扱えません。", 0, "大きな電卓")
+                MsgBox("与えられた数字は桁の位が大きすぎて取り扱えません。", vbOKOnly, "大きな電卓")
                 Exit Function
             End If
             xx = Left(xx, i - 1)
@@ -1036,7 +1036,7 @@ a:
             Loop
             k = k - 1
             If ds <> 0 Then
-                MsgBox("指定の指数は整数ではありません。", 0, "指数が整数の多倍長累乗計算")
+                MsgBox("指定の指数は整数ではありません。", vbOKOnly, "指数が整数の多倍長累乗計算")
                 z.x = -1
                 GoTo a
             End If
@@ -1079,15 +1079,15 @@ a:
 
         If x.s = 0 Then Exit Function
         If x.s = -1 Then
-            MsgBox("負の値の累乗根は求めません", 0, "多倍長計算平方根")
+            MsgBox("負の値の累乗根は求めません", vbOKOnly, "多倍長計算平方根")
             z.x = -1
             GoTo a
         ElseIf nr <= 0 Then
-            MsgBox("根数にゼロもしくは負の値は取り扱えません。", 0, "多倍長の累乗根")
+            MsgBox("根数にゼロもしくは負の値は取り扱えません。", vbOKOnly, "多倍長の累乗根")
             z.x = -1
             GoTo a
         ElseIf nr - Fix(nr) <> 0 Then
-            MsgBox("根数に整数値以外はは取り扱えません。", 0, "多倍長の累乗根")
+            MsgBox("根数に整数値以外はは取り扱えません。", vbOKOnly, "多倍長の累乗根")
             z.x = -1
             GoTo a
         ElseIf nr = 1.0# Then
@@ -1115,7 +1115,7 @@ a:
             Loop
 
         Else
-            MsgBox("累乗根は(1/1)～(1/1.0E+13)の範囲内のみを取り扱います。", 0, "多倍長の累乗根")
+            MsgBox("累乗根は(1/1)～(1/1.0E+13)の範囲内のみを取り扱います。", vbOKOnly, "多倍長の累乗根")
             z.x = -1
         End If
 a:
@@ -1199,7 +1199,7 @@ a:
         Next k
         ' Reaching k = 24 is reported as non-convergence and marks the result bad.
         If k >= 24 Then
-            MsgBox("収斂しませんでした。", 0, "ボールウェインの４次の収束公式によるπの計算")
+            MsgBox("収斂しませんでした。", vbOKOnly, "ボールウェインの４次の収束公式によるπの計算")
             en0.x = -1
         Else
             en0 = Div_RF(cn, an)
@@ -1563,7 +1563,7 @@ a:
         Next k
         ' k passes 100 only when no break occurred.
         If k > 100 Then
-            MsgBox("十分に収斂しませんでした。", 0, "Tan-1の多倍長計算")
+            MsgBox("十分に収斂しませんでした。", vbOKOnly, "Tan-1の多倍長計算")
             Atn_RF.x = -1
         End If
         Atn_RF.s = xx.s
@@ -1597,7 +1597,7 @@ a:
             Asn_RF = DivD_RF(xy, 2)
             Asn_RF.s = x.s
         ElseIf xy.s = -1 Then
-            MsgBox("絶対値が１よりも大きな数字の逆正弦は求められません。", 0, "Sin-1の多倍長計算")
+            MsgBox("絶対値が１よりも大きな数字の逆正弦は求められません。", vbOKOnly, "Sin-1の多倍長計算")
             Asn_RF.x = -1
         Else
             xy = Sqr_RF(xy)
@@ -1862,7 +1862,7 @@ a:
         xx = Subtract_RF(Multipl_RF(x, x), xx)
         ' A solution needs x ≥ 1.
         If xx.s = -1 Or x.s = -1 Then
-            MsgBox("この範囲には Acosh の解はありません。", 0, "Cosh-1の多倍長計算")
+            MsgBox("この範囲には Acosh の解はありません。", vbOKOnly, "Cosh-1の多倍長計算")
             Acosh_RF.x = -1
         Else
             Acosh_RF = Loge_RF(Add_RF(x, Sqr_RF(xx)))
@@ -1888,7 +1888,7 @@ a:
 
         ' Both 1 + x and 1 − x must be positive, i.e. |x| < 1.
         If xx.s <= 0 Or xy.s <= 0 Then
-            MsgBox("この範囲には Atanh の解はありません。", 0, "Tanh-1の多倍長計算")
+            MsgBox("この範囲には Atanh の解はありません。", vbOKOnly, "Tanh-1の多倍長計算")
             Atanh_RF.x = -1
             GoTo a
         End If
@@ -1974,7 +1974,7 @@ a:
         Mod_RF = New XGFloat(a.n)
         If a.s = 0 Then Exit Function
         If b.s = 0 Then
-            MsgBox("除算値がゼロです。", 0, "多倍長商の余り計算")
+            MsgBox("除算値がゼロです。", vbOKOnly, "多倍長商の余り計算")
             Mod_RF.x = -1
             Exit Function
         End If
@@ -2022,7 +2022,7 @@ a:
 
         ElseIf b.e > 10 Then
             '指数の絶対値が大きすぎればエラー
-            MsgBox("べき乗指数の絶対値が大きすぎて取り扱えません。", 0, "多倍長の累乗計算")
+            MsgBox("べき乗指数の絶対値が大きすぎて取り扱えません。", vbOKOnly, "多倍長の累乗計算")
             z.x = -1
 
         Else
@@ -2060,7 +2060,7 @@ a:
             'エラーとする
             'a.m(0)<0なら，a.s=-1のこと
             If a.s < 0 Then
-                MsgBox("負の値の累乗計算は整数値のべき数のみを取り扱います。", 0)
+                MsgBox("負の値の累乗計算は整数値のべき数のみを取り扱います。", vbOKOnly)
                 z.x = -1
                 GoTo a
             End If
@@ -2069,7 +2069,7 @@ a:
 
             'オーバーフローの抑止を仕掛ける
             If Math.Abs(e1) > 2000000000 Then
-                MsgBox("計算結果がオーバーフローしました。", 0, "多倍長の累乗計算")
+                MsgBox("計算結果がオーバーフローしました。", vbOKOnly, "多倍長の累乗計算")
                 z.x = -1
             Else
                 '指数の各要素ごとに，10^10乗根を取りながら累乗を掛け合わせる

@@ -8,7 +8,7 @@ Partial Public Class dBigCalculator
 
     Private Sub 逐次計算ToolStripMenuItem_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 逐次計算ToolStripMenuItem.Click
         If lbMode.Text = "逐次計算" Then
-            MsgBoxBC("ただいま、逐次計算実行中です。", 0, "計算モードの変更")
+            MsgBoxBC("ただいま、逐次計算実行中です。", vbOKOnly, "計算モードの変更")
             Exit Sub
         End If
 
@@ -18,7 +18,7 @@ Partial Public Class dBigCalculator
             "入力数値には、Xと２桁の数字で表した変数名が自動的に付けられます。" + vbCr + _
             "計算結果にも変数名が付けられ、その内容を示す数式も表示されます。" + vbCr + _
             "また、現在の数式は数式欄へ表示されるので確認ができます。"
-        If MsgBoxBC(Outstr, 4, "計算モードの変更") = MsgBoxResult.No Then Exit Sub
+        If MsgBoxBC(Outstr, vbYesNo, "計算モードの変更") = MsgBoxResult.No Then Exit Sub
 
         逐次計算セット()
 
@@ -45,7 +45,7 @@ Partial Public Class dBigCalculator
 
     Private Sub 数式計算ToolStripMenuItem_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 数式計算ToolStripMenuItem.Click
         If lbMode.Text = "数式計算" Then
-            MsgBoxBC("ただいま、数式計算実行中です。", 0, "計算モードの変更")
+            MsgBoxBC("ただいま、数式計算実行中です。", vbOKOnly, "計算モードの変更")
             Exit Sub
         End If
 
@@ -56,7 +56,7 @@ Partial Public Class dBigCalculator
             "変数の入力は、対応する数を数値欄へ記入後 Execボタンをクリックします。" + vbCr + _
             "全ての変数を入力し終われば計算が実行され結果が表示されます。" + vbCr + _
             "なお、メモリ内の数値を用いる場合は、あらかじめ保存しておきます。"
-        If MsgBoxBC(Outstr, 4, "計算モードの変更") = MsgBoxResult.No Then Exit Sub
+        If MsgBoxBC(Outstr, vbYesNo, "計算モードの変更") = MsgBoxResult.No Then Exit Sub
 
         数式計算セット()
 
@@ -278,7 +278,7 @@ Partial Public Class dBigCalculator
         ' formula, not just the selection.
         If tbFormula.SelectionLength <> 0 And lbIR.Text = "数式の入力中" Then
             If MsgBoxBC("CEボタン（Delキー）は入力値全体を消去します。" + vbLf + "部分的に消去する場合は入力エディトモードに入ってから行って下さい。" + vbLf + _
-                "入力値全体を消去していいですか。", 1, "入力値の消去") = MsgBoxResult.Cancel Then Exit Sub
+                "入力値全体を消去していいですか。", vbOKCancel, "入力値の消去") = MsgBoxResult.Cancel Then Exit Sub
         End If
 
         If lbMode.Text = "逐次計算" Then
@@ -519,7 +519,7 @@ Partial Public Class dBigCalculator
     Private Sub cmbMemoPlus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMemoPlus.Click
         If lbIR.Text <> "数式の入力中" Then
             ' Text in degree-minute-second form is refused before any parsing.
-            If InStr(1, tbNum.Text, "ﾟ") <> 0 Then MsgBoxBC(" 度分秒表示のときはメモリ加算できません。", 0, "メモリへの加算") : Exit Sub
+            If InStr(1, tbNum.Text, "ﾟ") <> 0 Then MsgBoxBC(" 度分秒表示のときはメモリ加算できません。", vbOKOnly, "メモリへの加算") : Exit Sub
             Dim nx1 As Short, A As XGFloat
             nx1 = Val(Strings.Right(lbX.Text, 2))
             ' A computed value (x = 0) is added at full precision instead of being re-read from
@@ -574,7 +574,7 @@ Partial Public Class dBigCalculator
             ' k passes 99 only when every variable either holds a value or is already in the
             ' formula.
             If k > 99 Then
-                MsgBoxBC("Ｘ変数は00～99使用済みです、Xのみを記入します。", 0, "未使用Ｘ変数の記入")
+                MsgBoxBC("Ｘ変数は00～99使用済みです、Xのみを記入します。", vbOKOnly, "未使用Ｘ変数の記入")
                 st = " X"
             Else
                 st = " X" + Strings.Right("0" + CStr(k), 2)

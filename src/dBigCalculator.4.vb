@@ -211,7 +211,7 @@ Partial Public Class dBigCalculator
                 tbFormula.BackColor = System.Drawing.Color.FromKnownColor(System.Drawing.KnownColor.Window)
             Else
                 If lbIR.Text = "数式の入力中" Then
-                    hs = MsgBoxBC("数式欄のエディトモードへ移行します。" & vbLf & "キー入力のみ有効です。" & vbLf & "また、電卓ボタンショートカット機能は利用できません。" & vbLf & "このモードから抜け出るには、再度Shift+Ctrl+Enterキーを押します。", 4, "数式欄エディトモード")
+                    hs = MsgBoxBC("数式欄のエディトモードへ移行します。" & vbLf & "キー入力のみ有効です。" & vbLf & "また、電卓ボタンショートカット機能は利用できません。" & vbLf & "このモードから抜け出るには、再度Shift+Ctrl+Enterキーを押します。", vbYesNo, "数式欄エディトモード")
                     If hs = MsgBoxResult.Yes Then
                         cmbBack.Tag = "fEdit"
                         tbFormula.BackColor = System.Drawing.Color.FromArgb(176, 248, 248)
@@ -262,7 +262,7 @@ Partial Public Class dBigCalculator
 		' Functs returns -1 on failure. In that case the slot and display stay unchanged.
 		i = Functs("Pai", Ndmy, Ndmy, Ndmy)
 		If i = -1 Then
-			Call MsgBoxBC("πの計算が正常に行われませんでした。", 0, "πの計算")
+			Call MsgBoxBC("πの計算が正常に行われませんでした。", vbOKOnly, "πの計算")
 			Exit Sub
 		End If
 		houseki = Val(VB.Right(lbX.Text, 2))
@@ -280,13 +280,13 @@ Partial Public Class dBigCalculator
         If InStr(1, tbNum.Text, "正常値でない") <> 0 Then Exit Sub
         ' A degrees-minutes-seconds display is text only and has no signed value to flip.
         If InStr(1, tbNum.Text, "ﾟ") <> 0 Then
-            Call MsgBoxBC("度分秒表示の符号逆転はできません", 0, "符号逆転")
+            Call MsgBoxBC("度分秒表示の符号逆転はできません", vbOKOnly, "符号逆転")
             Exit Sub
         End If
 
         If VB.Right(lbIR.Text, 17) = ": Recalled Memo.X" Then
             Call MsgBoxBC("呼び出したX付変数は符号を逆転して入力できません。" & vbLf & _
-                    "いったん、メモリへ入れ、それを呼び出して符号を逆転して下さい。", 0, "符号逆転")
+                    "いったん、メモリへ入れ、それを呼び出して符号を逆転して下さい。", vbOKOnly, "符号逆転")
             Exit Sub
         End If
 
@@ -377,13 +377,13 @@ Partial Public Class dBigCalculator
 		If tbFormula.Text = "" Then Exit Sub
 		
 		If InStr(1, tbNum.Text, "ﾟ") <> 0 Then
-            Call MsgBoxBC("度分秒表示のときは逆数をとれません", 0, "逆数")
+            Call MsgBoxBC("度分秒表示のときは逆数をとれません", vbOKOnly, "逆数")
             Exit Sub
         End If
 
         If VB.Right(lbIR.Text, 17) = ": Recalled Memo.X" Then
 			Call MsgBoxBC("呼び出したX付変数は逆数をとって入力できません。" & vbLf & _
-				"いったん、メモリへ入れ、それを呼び出して逆数をとって下さい。", 0, "逆数")
+				"いったん、メモリへ入れ、それを呼び出して逆数をとって下さい。", vbOKOnly, "逆数")
 			Exit Sub
 		End If
 		
@@ -393,7 +393,7 @@ Partial Public Class dBigCalculator
 		If Xn(thouseki).x = 0 And Not (lbIR.Text = "Input") Then NumX = Xn(thouseki)
 		' Zero is rejected before the division is attempted.
 		If NumX.s = 0 Then
-			Call MsgBoxBC("ゼロの逆数はとれません。", 0, "逆数の計算")
+			Call MsgBoxBC("ゼロの逆数はとれません。", vbOKOnly, "逆数の計算")
             Exit Sub
         End If
 		
@@ -403,7 +403,7 @@ Partial Public Class dBigCalculator
             Ndmy.ReSet(NumX.n, 1, 0, 1)
 			Je = Functs("/", Ndmy, NumX, Ndmy)
 			If Je = -1 Then
-				Call MsgBoxBC("逆数の計算が正常に行われませんでした。", 0, "逆数の計算")
+				Call MsgBoxBC("逆数の計算が正常に行われませんでした。", vbOKOnly, "逆数の計算")
 				Exit Sub
 			End If
 			
@@ -438,7 +438,7 @@ Partial Public Class dBigCalculator
 			
 			Je = Functs("/", Ndmy, NumX, Ndmy)
 			If Je = -1 Then
-				Call MsgBoxBC("逆数の計算が正常に行われませんでした。", 0, "逆数の計算")
+				Call MsgBoxBC("逆数の計算が正常に行われませんでした。", vbOKOnly, "逆数の計算")
 				Exit Sub
 			End If
 			lbIR.Text = lbIR.Text & "(1/x)"
@@ -479,7 +479,7 @@ Partial Public Class dBigCalculator
 			Call cmbFE_Click(Nothing, Nothing)
 			MJ2 = tbNum.Text
 			If InStr(1, MJ2, "e") <> 0 Then
-				Call MsgBoxBC("絶対値が範囲外のため度分秒への変換ができません", 0, "度分秒への変換")
+				Call MsgBoxBC("絶対値が範囲外のため度分秒への変換ができません", vbOKOnly, "度分秒への変換")
 				Exit Sub
 			End If
 		End If

@@ -470,7 +470,7 @@ ErrCalc:
             End If
         Next 
         '
-        MsgBoxBC("変数の数が制限を越えています(<100)。", 0, "数式モードの変数入力中")
+        MsgBoxBC("変数の数が制限を越えています(<100)。", vbOKOnly, "数式モードの変数入力中")
         Exit Sub
         '
 ExecAdd:
@@ -522,7 +522,7 @@ ExecErr:
             nxmax = nxmax + 1
             ' At 100 the scan stops with nxmax = 100 and that number not stored.
             If nxmax >= 100 Then
-                MsgBoxBC("数式内の変数の数が制限を越えました（<100）。", 0, "数式モードの変数入力準備")
+                MsgBoxBC("数式内の変数の数が制限を越えました（<100）。", vbOKOnly, "数式モードの変数入力準備")
                 Exit Sub
             End If
             nxs(nxmax) = j
