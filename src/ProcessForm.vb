@@ -16,7 +16,7 @@ Public Class ProcessForm
         j = 0
         Dim dBC1 As dBigCalculator = dBigCalculator
         'i=[計算の履歴]の数
-        For i = CShort(dBC1.NlbP - 1) To 0 Step -1
+        For i = dBC1.NlbP - 1 To 0 Step -1
             itemx(j) = New ListViewItem
             itemx(j).Text = dBC1.lbP(i, 0)
             itemx(j).SubItems.Add(dBC1.lbP(i, 1))
@@ -27,7 +27,7 @@ Public Class ProcessForm
         Next
         '100個になった場合
         If dBC1.lbP(99, 3) <> "" Then
-            For i = 99 To CShort(dBC1.NlbP + 1) Step -1
+            For i = 99 To dBC1.NlbP + 1 Step -1
                 itemx(j) = New ListViewItem
                 itemx(j).Text = dBC1.lbP(i, 0)
                 itemx(j).SubItems.Add(dBC1.lbP(i, 1))
@@ -43,11 +43,9 @@ Public Class ProcessForm
     End Sub
 
     Private Sub Process_Color()
-        Dim clx As Color
         BackColor = dBigCalculator.BackColor
         ' The main window's Tag must hold a Color.
-        clx = dBigCalculator.Tag
-        lbMaker.ForeColor = clx
+        lbMaker.ForeColor = dBigCalculator.Tag
         If BackColor = Color.FromArgb(192, 0, 0) Then
             lbProcess.ForeColor = Color.FromArgb(255, 192, 192)
         Else

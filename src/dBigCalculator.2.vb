@@ -3,7 +3,6 @@ Option Explicit On
 
 Imports System
 Imports System.IO
-Imports System.Text
 
 Partial Public Class dBigCalculator
     Inherits System.Windows.Forms.Form
@@ -56,7 +55,6 @@ Partial Public Class dBigCalculator
         ' Lines are stored from index 1, so at most 1000 lines fit. A longer file raises an error,
         ' the Catch below handles it, and nothing is written.
         Dim Buf(1000) As String
-        Dim buf2 As String
         Dim n As Short
         Dim i As Short
         Dim j As Short

@@ -108,7 +108,7 @@ Partial Public Class dBigCalculator
         lbAngle.Text = "Gradian"
     End Sub
 
-    Private Sub 計算履歴PToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 計算履歴ToolStripMenuItem.Click
+    Private Sub 計算履歴ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 計算履歴ToolStripMenuItem.Click
         Dim PrF As New ProcessForm
         ' Nothing is shown when NlbP is 0, which is also true right after the history wraps at row
         ' 99.

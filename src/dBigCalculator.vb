@@ -6,7 +6,7 @@ Partial Public Class dBigCalculator
     ''' Declared bounds in Visual Basic are upper indexes, not lengths, so every array below holds
     ''' one more element than the number in its declaration.
     ''' </summary>
-    Public BCColor As String      '背景の図形選択文字列=要素は','で区切り、後に'*'でBtnClassのPropertyを書く!
+    Public BCColor As String      '色の番号("0"～"9")
     Public Nsize As Short         'サイズ選択
     Public Ksize As Short         '計算式作成表示桁数
     Public Ksize1 As Short        '計算式作成表示桁数
@@ -53,10 +53,10 @@ Partial Public Class dBigCalculator
     Public XnSt(100) As String     'BaBクラスへの処理
     Public NlbP As Short   'lbP()の行数
     ''' <summary>
-    ''' Holds 100 rows, indexes 0 to 99, with columns 0 to 3. NlbP counts the rows in use, so it
-    ''' must stay at 100 or below.
+    ''' Holds 100 rows, indexes 0 to 99, with columns 0 to 3. NlbP is the row written next, and
+    ''' ProcessAdd sets it back to 0 after row 99.
     ''' </summary>
-    Public lbP(99, 3) As String    'lbP(*,0)=式,lbP(*,1)=答え,lbP(*,2)=4桁目以降の計算式 BaBクラスへの処理
+    Public lbP(99, 3) As String    'lbP(*,0)=名前,lbP(*,1)=値,lbP(*,2)=指数,lbP(*,3)=変数の内容 BaBクラスへの処理
     Private nz As Short
     Private Zn(100) As XGFloat  'BaBクラスへの処理
     ''' <summary>
@@ -68,7 +68,7 @@ Partial Public Class dBigCalculator
 
     Public FuncF As Functions
     Public Scl As Short
-    Private BgBgCType As String         'background Color type
+    Private BgBgCType As String         'settings code in ReadMe.txt: type and mode, colour, digits, angle, size
     Private readmePath As String
     Private MeHeight As String
 
